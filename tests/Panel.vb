@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
@@ -7,6 +8,27 @@ Imports System.Reflection
 Friend Module Panel
     ''' <summary>The captions of the message boxes closed during the last Run, in order.</summary>
     Friend Shown As New List(Of String)
+
+    ''' <summary>The program's folder (the test output, as shadow copying is off) and its stored copies.</summary>
+    Friend ReadOnly Folder As String = Path.GetDirectoryName(GetType(ControlPanel).Assembly.Location)
+    Friend ReadOnly Content As String = Path.Combine(Folder, "_evneriocommander_content")
+
+    ''' <summary>
+    ''' Points userprofile at a profile folder in the test output and returns the video settings
+    ''' file under it that the jobs write.
+    ''' </summary>
+    Function UseProfile() As String
+        Dim profile = Path.Combine(Folder, "profile")
+        Environment.SetEnvironmentVariable("userprofile", profile)
+        Return Path.Combine(profile, "AppData", "Local", "2K Games", "Mafia II", "Saves", "videoconfig.cfg")
+    End Function
+
+    ''' <summary>Writes text of its own into a stored copy, so that its copy can be told apart, and returns it.</summary>
+    Function Stamp(stored As String) As String
+        Dim text = Path.GetFileName(stored) & " " & Guid.NewGuid().ToString()
+        File.WriteAllText(stored, text)
+        Return text
+    End Function
 
     Sub Click(control As Control)
         Dim onClick = GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
