@@ -112,5 +112,21 @@ Partial Public Class ControlPanel
         MessageBox.Show("Your settings have been restored to default! Please start your game now.", "Restoration Completed Successfully", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
+    ''' <summary>
+    ''' Copies the stored video settings for the selected resolution line over the live ones. Each
+    ''' line's stored copy sits in a folder named after the line's SelectedIndex in the menu. Dashed
+    ''' lines, mode titles and blank lines hold no resolution, so for them nothing is copied.
+    ''' </summary>
+    Private Sub OptimizeButton_Click(sender As Object, e As EventArgs) Handles OptimizeButton.Click
+        If Not OptimizationSelectionMenu.Text.Contains(" x ") Then
+            MessageBox.Show("Please select a resolution under one of the optimization modes (Stock Low, Ultra Low or Potato Low) first!", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
+        End If
+
+        Dim readProfile As String = Environment.GetEnvironmentVariable("userprofile")
+        My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\_evneriocommander_content\_evneriocommander_ID" & OptimizationSelectionMenu.SelectedIndex & "\videoconfig.cfg", readProfile & "\AppData\Local\2K Games\Mafia II\Saves\videoconfig.cfg", True)
+
+        MessageBox.Show("Your game has been optimized! Please start your game now.", "Optimization Completed Successfully", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
 
 End Class
