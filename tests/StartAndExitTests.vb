@@ -10,7 +10,7 @@ Public Class StartAndExitTests
                   End Sub)
         Assert.Equal({"Information"}, Shown)
         Assert.NotNull(background)
-        Assert.NotNull(icon)
+        Assert.NotSame(New Form().Icon, icon) ' its own, not the default icon
     End Sub
 
     <Fact>
